@@ -14,6 +14,7 @@ Public Class frmMain
         Try
             giDefaultSeconds = ReadIni("Settings", "giDefaultSeconds", 30.ToString())
             giSeconds = giDefaultSeconds
+            gsServiceName = ReadIni("Service", "ServiceName", My.Application.Info.AssemblyName & "Service")
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "LoadProgramSettings", ex.Message, Erl)
@@ -246,7 +247,7 @@ Public Class frmMain
 
     Private Sub cmdUpdate_Click(sender As Object, e As EventArgs) Handles cmdUpdate.Click
         Try
-            Dim mydownloader As New Downloader_class("https://updates.example/zips/Tools/ProcMan/ProcMan_Install.exe", System.Environment.GetEnvironmentVariable("Temp") + "\ProcMan_install.exe", Me.ProgressBar1, Me.lblStatus, True, True, False)
+            Dim mydownloader As New Downloader_class(ReadIni("Settings", "UpdateURL", "https://updates.example/zips/Tools/ProcMan/ProcMan_Install.exe"), System.Environment.GetEnvironmentVariable("Temp") + "\ProcMan_install.exe", Me.ProgressBar1, Me.lblStatus, True, True, False)
             End
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "cmdUpdate_Click", ex.Message, Erl)

@@ -37,6 +37,7 @@ Public Class frmSettings
                 '' service stuff
                 WriteIni("Service", "ServiceInstallAsUser", CStr(rbServiceInstallAsUser.Checked))
                 WriteIni("Service", "ServiceName", txtServiceName.Text)
+                gsServiceName = txtServiceName.Text
                 WriteIni("Service", "ServicePassword", EncryptString(txtServicePassword.Text))
                 WriteIni("Service", "ServiceUser", txtServiceUser.Text)
                 '' since we set a default seconds, set current seconds to match the new setting
@@ -84,6 +85,11 @@ Public Class frmSettings
 
     Private Sub cmdServiceStop_Click(sender As System.Object, e As System.EventArgs) Handles cmdServiceStop.Click
         ServiceControl(gsServiceName, ServiceFunction_enum.Stop_e, Me, "", "", "", "", "", "")
+    End Sub
+
+    Private Sub cmdRestartService_Click(sender As System.Object, e As System.EventArgs) Handles cmdRestartService.Click
+        ServiceControl(gsServiceName, ServiceFunction_enum.Stop_e, Me, "", "", "", "", "", "")
+        ServiceControl(gsServiceName, ServiceFunction_enum.Start_e, Me, "", "", "", "", "", "")
     End Sub
 
     Private Sub cmdServiceInstall_Click(sender As System.Object, e As System.EventArgs) Handles cmdServiceInstall.Click
