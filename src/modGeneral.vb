@@ -23,6 +23,21 @@ Module modGeneral
     End Sub
 
     ''' <summary>
+    ''' Reads one ini line: a section header becomes sCurrentSection and gives "", a key line gives
+    ''' its key, and any other line gives Nothing.
+    ''' </summary>
+    Private Function IniKeyOf(ByVal sLine As String, ByRef sCurrentSection As String) As String
+        sLine = sLine.Trim()
+        If sLine.StartsWith("[") AndAlso sLine.EndsWith("]") Then
+            sCurrentSection = sLine.Substring(1, sLine.Length - 2).Trim()
+            Return ""
+        ElseIf sLine.Contains("=") Then
+            Return sLine.Substring(0, sLine.IndexOf("=")).Trim()
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>
     ''' Section and key match ignoring case; a missing file, section or key gives sDefault.
     ''' </summary>
     Public Function ReadIni(ByVal sSection As String, ByVal sKey As String, ByVal sDefault As String) As String
@@ -31,14 +46,10 @@ Module modGeneral
             If IO.File.Exists(msIniPath) Then
                 Dim sCurrentSection As String = ""
                 For Each sLine As String In IO.File.ReadAllLines(msIniPath)
-                    sLine = sLine.Trim()
-                    If sLine.StartsWith("[") AndAlso sLine.EndsWith("]") Then
-                        sCurrentSection = sLine.Substring(1, sLine.Length - 2).Trim()
-                    ElseIf sCurrentSection.ToUpper() = sSection.ToUpper() AndAlso sLine.Contains("=") Then
-                        If sLine.Substring(0, sLine.IndexOf("=")).Trim().ToUpper() = sKey.ToUpper() Then
-                            sValue = sLine.Substring(sLine.IndexOf("=") + 1).Trim()
-                            Exit For
-                        End If
+                    Dim sLineKey As String = IniKeyOf(sLine, sCurrentSection)
+                    If sLineKey IsNot Nothing AndAlso sCurrentSection.ToUpper() = sSection.ToUpper() AndAlso sLineKey.ToUpper() = sKey.ToUpper() Then
+                        sValue = sLine.Substring(sLine.IndexOf("=") + 1).Trim()
+                        Exit For
                     End If
                 Next
             End If
@@ -58,16 +69,14 @@ Module modGeneral
             Dim sCurrentSection As String = ""
             Dim iInsertAt As Integer = -1
             For i As Integer = 0 To lstLines.Count - 1
-                Dim sLine As String = lstLines(i).Trim()
-                If sLine.StartsWith("[") AndAlso sLine.EndsWith("]") Then
-                    sCurrentSection = sLine.Substring(1, sLine.Length - 2).Trim()
-                    If sCurrentSection.ToUpper() = sSection.ToUpper() Then iInsertAt = i + 1
-                ElseIf sCurrentSection.ToUpper() = sSection.ToUpper() AndAlso sLine.Contains("=") Then
-                    If sLine.Substring(0, sLine.IndexOf("=")).Trim().ToUpper() = sKey.ToUpper() Then
+                Dim sLineKey As String = IniKeyOf(lstLines(i), sCurrentSection)
+                If sLineKey IsNot Nothing AndAlso sCurrentSection.ToUpper() = sSection.ToUpper() Then
+                    If sLineKey.ToUpper() = sKey.ToUpper() Then
                         lstLines(i) = sKey & "=" & sValue
                         IO.File.WriteAllLines(msIniPath, lstLines.ToArray())
                         Exit Sub
                     End If
+                    ' A new key goes after the section's header or its last key.
                     iInsertAt = i + 1
                 End If
             Next

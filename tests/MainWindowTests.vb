@@ -107,12 +107,18 @@ Public Class MainWindowTests
         Assert.InRange(giSeconds, 7, 9)
     End Sub
 
-    <Fact>
-    Public Sub ContextMenuSetsThePriorityOfTheSelectedProcess()
+    ''' <summary>Opens the main window with a listed running process selected in the active list.</summary>
+    Private Function SelectListedProcess() As Process
         Dim p As Process = StartProcess("sleep", "60")
         WriteControlList("sleep", "Normal")
         OpenMain()
         ActiveRow(p).Selected = True
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub ContextMenuSetsThePriorityOfTheSelectedProcess()
+        Dim p As Process = SelectListedProcess()
         Main.SetPriorityToIdleToolStripMenuItem.PerformClick()
         p.Refresh()
         Assert.Equal(ProcessPriorityClass.Idle, p.PriorityClass)
@@ -123,10 +129,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub KillEndsTheSelectedProcessAfterYes()
-        Dim p As Process = StartProcess("sleep", "60")
-        WriteControlList("sleep", "Normal")
-        OpenMain()
-        ActiveRow(p).Selected = True
+        Dim p As Process = SelectListedProcess()
         AnswerMessage(AddressOf Main.KillToolStripMenuItem.PerformClick, DialogResult.No)
         Assert.False(p.HasExited)
         AnswerMessage(AddressOf Main.KillToolStripMenuItem.PerformClick, DialogResult.Yes)
