@@ -17,10 +17,11 @@ Public Class frmEdit
             Me.ShowDialog(CallingForm)
 
 
-            ' Both ByRef values are overwritten even on Cancel, so callers must check the return
-            ' value.
-            sProcessName = cboProcessName.Text
-            ProcessPriorityName = cboPriority.Text
+            ' The ByRef values change only on OK, so a cancelled edit leaves the entry as it was.
+            If mbOK = True Then
+                sProcessName = cboProcessName.Text
+                ProcessPriorityName = cboPriority.Text
+            End If
 
             ' Only cmdOk_Click sets mbOK, so the ShowDialog result is ignored and closing the
             ' dialog any other way returns False.

@@ -39,12 +39,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub EditSavesTheChangedNameAndPriority()
+    Public Sub EditSavesTheChangedNameAndPriorityAndCancelLeavesTheEntry()
         WriteControlList("notepad", "High", "calc", "Idle")
         OpenMain()
         Main.lstControlList.Items(1).Selected = True
-        AnswerEdit(AddressOf Main.cmdEditProcess.PerformClick, "calc2", "Below Normal", True)
-        Assert.Equal("notepad=High,calc2=Below Normal", SavedControlList())
+        AnswerEdit(AddressOf Main.cmdEditProcess.PerformClick, "gedit", "Normal", False)
+        Assert.Equal({"calc", "Idle"}, {Main.lstControlList.Items(1).Text, Main.lstControlList.Items(1).SubItems(1).Text})
+        Main.lstControlList.Items(1).Selected = False
+        Main.lstControlList.Items(0).Selected = True
+        AnswerEdit(AddressOf Main.cmdEditProcess.PerformClick, "notepad2", "Below Normal", True)
+        Assert.Equal("notepad2=Below Normal,calc=Idle", SavedControlList())
     End Sub
 
     <Fact>
