@@ -1,11 +1,9 @@
 ''' <summary>
 ''' Downloads a file over HTTP while a progress bar and a status label show how far it got, then
 ''' can start it. The download is finished when the constructor returns; the window keeps painting
-''' meanwhile.
+''' meanwhile. A failure is shown on the status label and raised to the caller.
 ''' </summary>
 Public Class Downloader_class
-    Private msModuleName As String = "Downloader_class"
-
     ''' <summary>
     ''' bOverwrite replaces a file already at sFilePath, otherwise that file is kept and nothing is
     ''' downloaded. bStartWhenDone starts the file afterwards, and bWaitForExit then waits until
@@ -41,7 +39,7 @@ Public Class Downloader_class
             End If
         Catch ex As Exception
             oStatusLabel.Text = "Download failed: " & ex.Message
-            WriteToErrorLog(msModuleName, "New", ex.Message, Erl)
+            Throw
         Finally
             oProgressBar.Visible = False
             Application.DoEvents()

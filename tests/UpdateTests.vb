@@ -48,12 +48,13 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Public Sub WithNoServerTheErrorIsLoggedAndShown()
+    Public Sub WithNoServerTheFailureIsShownAndLoggedAndTheProgramStaysOpen()
+        WriteIni("Settings", "UpdateURL", "http://127.0.0.1:" & FreePort() & "/zips/Tools/ProcMan/ProcMan_Install.exe")
         OpenMain()
-        IO.File.Delete(msInstaller)
-        Dim oDownloader As New Downloader_class("http://127.0.0.1:" & FreePort() & "/zips/Tools/ProcMan/ProcMan_Install.exe", msInstaller, Main.ProgressBar1, Main.lblStatus, True, True, False)
+        Main.cmdUpdate.PerformClick()
+        Assert.True(Main.Visible)
         Assert.StartsWith("Download failed", Main.lblStatus.Text)
-        Assert.Contains("Downloader_class", IO.File.ReadAllText(My.Application.Info.DirectoryPath & "/ErrorLog.txt"))
+        Assert.Contains("cmdUpdate_Click", IO.File.ReadAllText(My.Application.Info.DirectoryPath & "/ErrorLog.txt"))
         Assert.False(Main.ProgressBar1.Visible)
     End Sub
 End Class
