@@ -403,10 +403,10 @@ Public Class frmMain
         Try
             ' ServiceController throws when Status is read for a name with no installed service.
             ' Any such error shows "Not Installed".
-            Dim oService As New ServiceController(gsServiceName)
-            oService.Refresh()
-            lblServiceStatus.Text = oService.Status.ToString()
-            oService = Nothing
+            Using oService As New ServiceController(gsServiceName)
+                oService.Refresh()
+                lblServiceStatus.Text = oService.Status.ToString()
+            End Using
 
         Catch ex As Exception
             lblServiceStatus.Text = "Not Installed"

@@ -27,12 +27,13 @@ Public Class frmSettings
         Try
             ' If the text cannot convert to an integer, the exception is logged below and nothing
             ' is saved or closed.
-            giDefaultSeconds = CInt(MakeZeroIfNull(txtSeconds.Text, ""))
+            Dim iSeconds As Integer = CInt(MakeZeroIfNull(txtSeconds.Text, ""))
             ' Reads as "not greater than zero", so zero and negatives are rejected and the form
             ' stays open with nothing written.
-            If giDefaultSeconds > 0 = False Then
+            If iSeconds > 0 = False Then
                 MsgBox("Enter more then 0")
             Else
+                giDefaultSeconds = iSeconds
                 WriteIni("Settings", "giDefaultSeconds", CStr(giDefaultSeconds))
                 '' service stuff
                 WriteIni("Service", "ServiceInstallAsUser", CStr(rbServiceInstallAsUser.Checked))
