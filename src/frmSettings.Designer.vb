@@ -33,7 +33,7 @@ Partial Class frmSettings
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmdServices = New System.Windows.Forms.Button()
         Me.txtServicePassword = New System.Windows.Forms.TextBox()
-        Me.Label42 = New System.Windows.Forms.Label()
+        Me.lblServicePassword = New System.Windows.Forms.Label()
         Me.txtServiceUser = New System.Windows.Forms.TextBox()
         Me.cmdServiceStart = New System.Windows.Forms.Button()
         Me.cmdServiceRemove = New System.Windows.Forms.Button()
@@ -112,7 +112,7 @@ Partial Class frmSettings
         Me.GroupBox8.Controls.Add(Me.Label3)
         Me.GroupBox8.Controls.Add(Me.cmdServices)
         Me.GroupBox8.Controls.Add(Me.txtServicePassword)
-        Me.GroupBox8.Controls.Add(Me.Label42)
+        Me.GroupBox8.Controls.Add(Me.lblServicePassword)
         Me.GroupBox8.Controls.Add(Me.txtServiceUser)
         Me.GroupBox8.Controls.Add(Me.cmdServiceStart)
         Me.GroupBox8.Controls.Add(Me.cmdServiceRemove)
@@ -167,14 +167,14 @@ Partial Class frmSettings
         Me.txtServicePassword.TabIndex = 7
         Me.txtServicePassword.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'Label42
+        'lblServicePassword
         '
-        Me.Label42.AutoSize = True
-        Me.Label42.Location = New System.Drawing.Point(76, 109)
-        Me.Label42.Name = "Label42"
-        Me.Label42.Size = New System.Drawing.Size(56, 13)
-        Me.Label42.TabIndex = 6
-        Me.Label42.Text = "Password:"
+        Me.lblServicePassword.AutoSize = True
+        Me.lblServicePassword.Location = New System.Drawing.Point(76, 109)
+        Me.lblServicePassword.Name = "lblServicePassword"
+        Me.lblServicePassword.Size = New System.Drawing.Size(56, 13)
+        Me.lblServicePassword.TabIndex = 6
+        Me.lblServicePassword.Text = "Password:"
         '
         'txtServiceUser
         '
@@ -372,7 +372,7 @@ Partial Class frmSettings
     Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdServices As System.Windows.Forms.Button
     Friend WithEvents txtServicePassword As System.Windows.Forms.TextBox
-    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents lblServicePassword As System.Windows.Forms.Label
     Friend WithEvents txtServiceUser As System.Windows.Forms.TextBox
     Friend WithEvents cmdServiceStart As System.Windows.Forms.Button
     Friend WithEvents cmdServiceRemove As System.Windows.Forms.Button

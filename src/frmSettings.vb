@@ -64,7 +64,7 @@ Public Class frmSettings
     ''' <summary>
     ''' Clicking the Password label toggles whether the password is masked.
     ''' </summary>
-    Private Sub Label42_Click(sender As Object, e As System.EventArgs) Handles Label42.Click
+    Private Sub lblServicePassword_Click(sender As Object, e As System.EventArgs) Handles lblServicePassword.Click
         ShowOrHidePassword(txtServicePassword)
     End Sub
 

@@ -66,9 +66,9 @@ Public Class SettingsTests
                        s.txtServiceUser.Text = "bob"
                        s.txtServicePassword.Text = "secret"
                        Dim oClick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                       oClick.Invoke(s.Label42, {EventArgs.Empty})
+                       oClick.Invoke(s.lblServicePassword, {EventArgs.Empty})
                        Assert.Equal(ChrW(0), s.txtServicePassword.PasswordChar)
-                       oClick.Invoke(s.Label42, {EventArgs.Empty})
+                       oClick.Invoke(s.lblServicePassword, {EventArgs.Empty})
                        Assert.Equal("*"c, s.txtServicePassword.PasswordChar)
                        s.cmdSave.PerformClick()
                    End Sub)
