@@ -125,7 +125,6 @@ Public Class frmMain
         Try
             If lstControlList.SelectedItems.Count > 0 Then
                 SetStatus("Editing Process", Color.Yellow)
-                Dim lv As ListViewItem = lstControlList.SelectedItems(0)
                 If frmEdit.LoadTheForm(lstControlList.SelectedItems(0).SubItems(0).Text, lstControlList.SelectedItems(0).SubItems(1).Text, Me) = True Then
                     SaveControlList()
                 End If
@@ -171,16 +170,14 @@ Public Class frmMain
             SetStatus("Processing Active List", Color.Yellow)
             For Each lv As ListViewItem In lstActiveList.Items
                 Dim sID As String = lv.SubItems(0).Text
-                Dim sActivePriority As String = lv.SubItems(1).Text
                 Dim oPriority As Diagnostics.ProcessPriorityClass
                 ' SubItems(1) is the process name. Every running instance with that name gets the
                 ' same priority.
                 Dim bFound As Boolean = FindControlItem(lv.SubItems(1).Text, oPriority)
                 If bFound = True Then
-                    Dim p As System.Diagnostics.Process = New System.Diagnostics.Process
+                    Dim p As Process = Nothing
                     If GetProcessByID(sID, p) = True Then
-                        If SetPriorityToProcess(p, oPriority) = True Then
-                        End If
+                        SetPriorityToProcess(p, oPriority)
                     End If
                 End If
             Next
@@ -345,7 +342,7 @@ Public Class frmMain
         Try
             If lstActiveList.SelectedItems.Count > 0 Then
                 If MsgBox("Are you sure", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    Dim p As New Process
+                    Dim p As Process
                     ' Only the first selected row is used. Kill throws if the process has already
                     ' exited, and the error is logged.
                     p = Process.GetProcessById(lstActiveList.SelectedItems(0).Text)
